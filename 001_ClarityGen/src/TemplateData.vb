@@ -63,11 +63,11 @@ Public Class TemplateData
             ' Quit runs only after the workbook is closed, so Excel has nothing open when it is
             ' told to exit.
             xlApp.Quit()
-            If xlWorkBook IsNot Nothing Then
+            If xlWorkBook IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(xlWorkBook) Then
                 System.Runtime.InteropServices.Marshal.ReleaseComObject(xlWorkBook)
             End If
             xlWorkBook = Nothing
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
             xlApp = Nothing 'Clean Up
             ' Collecting and then waiting for finalizers frees COM wrappers that were never
             ' released directly, such as the Worksheet and Range objects from the Fill methods, so

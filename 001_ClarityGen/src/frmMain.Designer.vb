@@ -133,6 +133,8 @@ Partial Public Class frmMain
         'MenuItem10
         '
         Me.MenuItem10.Index = 0
+        Me.MenuItem10.Shortcut = System.Windows.Forms.Shortcut.F1
+        Me.MenuItem10.ShowShortcut = False
         Me.MenuItem10.Text = "&Contents... (F1)"
         '
         'MenuItem9

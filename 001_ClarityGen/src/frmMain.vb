@@ -306,6 +306,10 @@ Partial Public Class frmMain
         Me.Close()
     End Sub
 
+    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+        Me.Close()
+    End Sub
+
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Convert the white background to transparent
         Dim uBit As New System.Drawing.Bitmap(cmdOpen.Image)

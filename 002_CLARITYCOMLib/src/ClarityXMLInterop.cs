@@ -20,6 +20,22 @@ namespace CLARITYCOMLib {
         DClarityXMLEvent10_Event
     {
 
+        public virtual extern event DClarityXMLEvent10_HaveDisconnectedEventHandler HaveDisconnected;
+        [DispId(1)]
+        public extern virtual string Hostname {
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            get;
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            [param: In, MarshalAs(UnmanagedType.BStr)]
+            set; }
+        [DispId(2)]
+        public extern virtual int PortNumber {
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            [param: In]
+            set; }
         /// <remarks>
         ///Call "new ClarityXML10Class()" to get a new instance of ClarityXML10Class and expose the default interface IClarityXML10
         /// </remarks>

@@ -14,6 +14,13 @@ namespace CLARITYCOMLib
     public interface IClarityXML10
     {
         /// <summary>
+        /// The server's host name and port, set before Connect.
+        /// </summary>
+        [DispId(1)]
+        string Hostname { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(1)] get; [param: In, MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(1)] set; }
+        [DispId(2)]
+        int PortNumber { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(2)] get; [param: In] [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(2)] set; }
+        /// <summary>
         /// Must succeed before any other call reaches the server; the return is a status code, not
         /// a handle.
         /// </summary>

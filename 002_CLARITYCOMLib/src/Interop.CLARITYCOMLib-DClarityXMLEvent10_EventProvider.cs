@@ -108,6 +108,12 @@ internal sealed class DClarityXMLEvent10_EventProvider : DClarityXMLEvent10_Even
     }
 
 
+    event DClarityXMLEvent10_HaveDisconnectedEventHandler DClarityXMLEvent10_Event.HaveDisconnected
+    {
+        add { add_HaveDisconnected(value); }
+        remove { remove_HaveDisconnected(value); }
+    }
+
     //====================================================================
     //====================================================================
     public DClarityXMLEvent10_EventProvider(object pContainer)

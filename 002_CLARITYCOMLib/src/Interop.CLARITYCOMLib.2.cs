@@ -102,6 +102,10 @@ namespace CLARITYCOMLib
         PageWait = 1,
         
         PageNoWait = 2,
+        
+        cxTime = 3,
+        
+        cxCycles = 4,
     }
     
     [System.Runtime.InteropServices.GuidAttribute("F1648280-0BEA-44F5-A24F-3D67DE63F4DB")]
