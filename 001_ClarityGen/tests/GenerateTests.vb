@@ -2,7 +2,7 @@
 Public Class GenerateTests
 
     ''' <summary>Picks the day sheet and clicks Generate > Clarity Job, as a user does.</summary>
-    Private Shared Function Generate(ByVal sDaySheet As String, ByVal boxes As MessageBoxes) As frmMain
+    Private Shared Function Generate(ByVal sDaySheet As String) As frmMain
         Dim frm As New frmMain
         frm.lblFileName.Text = sDaySheet
         frm.MenuItem5.PerformClick()
@@ -24,7 +24,7 @@ Public Class GenerateTests
         ProgramFolder.WriteSettings(sJobs)
 
         Using boxes As New MessageBoxes
-            Dim frm As frmMain = Generate(TwoEventDaySheet(), boxes)
+            Dim frm As frmMain = Generate(TwoEventDaySheet())
 
             Assert.Empty(boxes.Titles)
             Dim sJob As String = Path.Combine(sJobs, "Job" & Now.ToString("yyyyMMdd") & "_01.ppj")
@@ -55,7 +55,7 @@ Public Class GenerateTests
         File.WriteAllText(sFirst, "earlier job")
 
         Using boxes As New MessageBoxes
-            Generate(TwoEventDaySheet(), boxes)
+            Generate(TwoEventDaySheet())
         End Using
 
         Assert.Equal("earlier job", File.ReadAllText(sFirst))
@@ -68,7 +68,7 @@ Public Class GenerateTests
         ProgramFolder.WriteSettings(sJobs, iPortNo:=0)
 
         Using boxes As New MessageBoxes
-            Generate(TwoEventDaySheet(), boxes)
+            Generate(TwoEventDaySheet())
             Assert.Equal({"Problem connecting to Clarity"}, boxes.Titles)
         End Using
 
@@ -81,7 +81,7 @@ Public Class GenerateTests
         ProgramFolder.WriteSettings(sJobs)
 
         Using boxes As New MessageBoxes
-            Dim frm As frmMain = Generate(Path.Combine(sJobs, "missing.xls"), boxes)
+            Dim frm As frmMain = Generate(Path.Combine(sJobs, "missing.xls"))
             Assert.Equal({"File does not exist"}, boxes.Titles)
             Assert.Empty(frm.lstMessage.Items)
         End Using

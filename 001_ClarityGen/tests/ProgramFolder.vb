@@ -31,11 +31,10 @@ Public Class ProgramFolder
     '''     Writes Settings.xml with one empty row, then fills it through the program's own
     '''     SaveSettingsToFile, with the shipped samples and the stand-in's template job.
     ''' </summary>
-    Friend Shared Sub WriteSettings(ByVal sJobPath As String, Optional ByVal iPortNo As Integer = 5000, _
-                                    Optional ByVal sTemplateSettings As String = Nothing)
+    Friend Shared Sub WriteSettings(ByVal sJobPath As String, Optional ByVal iPortNo As Integer = 5000)
         File.WriteAllText(Application.StartupPath & "/Settings.xml", "<settings><ClarityGen_Settings /></settings>")
         SaveSettingsToFile(Sample(""), sJobPath, Sample("Jobs/Template.ppj"), "Job", "yyyyMMdd", "_00", 100, 10, _
-                           "localhost", iPortNo, If(sTemplateSettings, Sample("Samples/TemplateSettings.xls")))
+                           "localhost", iPortNo, Sample("Samples/TemplateSettings.xls"))
     End Sub
 
     ''' <summary>A file that ships beside ClarityGen, which the build copies beside the tests.</summary>
