@@ -134,8 +134,12 @@ Partial Public Class frmMain
         Loop
 
         ' The template job is loaded and first saved under sNew. The pages below are then added to
-        ' that loaded job.
-        Call LoadClarityJob(objClarity, sNew, mMessage)
+        ' that loaded job. If either step fails, LoadClarityJob has logged which, and no pages are
+        ' made.
+        If Not LoadClarityJob(objClarity, sNew, mMessage) Then
+            objClarity.Disconnect()
+            Exit Sub
+        End If
 
         ' Now, loop through the events (ECI array)
         iStopAtTime = ECI.Count
@@ -249,7 +253,7 @@ Partial Public Class frmMain
             iTmp = objClarity.LoadJob(sTemplateFile, "", True)
             iTries = iTries + 1
         Loop
-        If iTries = iMaxTries Then
+        If iTmp <> 0 Then
             mMessage.Message("Could not load template file")
             Return False
         End If
@@ -261,7 +265,7 @@ Partial Public Class frmMain
             iTmp = objClarity.SaveJob(sFileName, "")
             iTries = iTries + 1
         Loop
-        If iTries = iMaxTries Then
+        If iTmp <> 0 Then
             mMessage.Message("Could not save job")
             Return False
         Else

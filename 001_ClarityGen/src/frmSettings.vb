@@ -110,13 +110,14 @@ Public Class frmSettings
        End Sub
 
        Private Sub txtStartPage_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtStartPage.Validating
-           If Not IsNumeric(txtStartPage.Text) Then
-               MessageBox.Show("Start Page Number must be a number", "Problem", MessageBoxButtons.OK, MessageBoxIcon.Information)
+           Dim iStartPage As Integer
+           If Not Integer.TryParse(txtStartPage.Text, iStartPage) Then
+               MessageBox.Show("Start Page Number must be a whole number", "Problem", MessageBoxButtons.OK, MessageBoxIcon.Information)
                eventArgs.Cancel = True
            Else
                ' There is only a lower bound. Setting Cancel keeps focus in the box until the
                ' value is 100 or more.
-               If Integer.Parse(txtStartPage.Text) < 100 Then
+               If iStartPage < 100 Then
                    MessageBox.Show("Start Page Number must be 100 or greater", "Problem", MessageBoxButtons.OK, MessageBoxIcon.Information)
                    eventArgs.Cancel = True
                End If
@@ -124,12 +125,13 @@ Public Class frmSettings
        End Sub
 
        Private Sub txtPageIncrement_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtPageIncrement.Validating
-           If Not IsNumeric(txtPageIncrement.Text) Then
-               MessageBox.Show("Page Increment must be a number", "Problem", MessageBoxButtons.OK, MessageBoxIcon.Information)
+           Dim iPageIncrement As Integer
+           If Not Integer.TryParse(txtPageIncrement.Text, iPageIncrement) Then
+               MessageBox.Show("Page Increment must be a whole number", "Problem", MessageBoxButtons.OK, MessageBoxIcon.Information)
                eventArgs.Cancel = True
            Else
                ' Values below 10 are refused, and focus stays in the box.
-               If Integer.Parse(txtPageIncrement.Text) < 10 Then
+               If iPageIncrement < 10 Then
                    MessageBox.Show("Page Increment must be 10 or greater", "Problem", MessageBoxButtons.OK, MessageBoxIcon.Information)
                    eventArgs.Cancel = True
                End If
@@ -137,12 +139,13 @@ Public Class frmSettings
        End Sub
 
        Private Sub txtPortNo_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtPortNo.Validating
-           If Not IsNumeric(txtPortNo.Text) Then
-               MessageBox.Show("Port Number must be a number", "Problem", MessageBoxButtons.OK, MessageBoxIcon.Information)
+           Dim iPortNo As Integer
+           If Not Integer.TryParse(txtPortNo.Text, iPortNo) Then
+               MessageBox.Show("Port Number must be a whole number", "Problem", MessageBoxButtons.OK, MessageBoxIcon.Information)
                eventArgs.Cancel = True
            Else
                ' Only 0 and negatives are refused. No upper limit is checked here.
-               If Integer.Parse(txtPortNo.Text) < 1 Then
+               If iPortNo < 1 Then
                    MessageBox.Show("Port Number must be 1 or greater", "Problem", MessageBoxButtons.OK, MessageBoxIcon.Information)
                    eventArgs.Cancel = True
                End If

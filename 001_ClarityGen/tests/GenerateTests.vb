@@ -76,6 +76,21 @@ Public Class GenerateTests
     End Sub
 
     <Fact>
+    Public Sub ATemplateJobThatCannotBeLoadedMakesNoPagesAndIsNotReportedAsCreated()
+        Dim sJobs As String = ProgramFolder.NewFolder()
+        ProgramFolder.WriteSettings(sJobs, sTemplateFile:=Path.Combine(sJobs, "missing.ppj"))
+
+        Using boxes As New MessageBoxes
+            Dim frm As frmMain = Generate(TwoEventDaySheet())
+            Dim messages As List(Of String) = frm.lstMessage.Items.Cast(Of String)().Select(Function(s) s.Substring(s.IndexOf(": ") + 2)).ToList()
+            Assert.Contains("Could not load template file", messages)
+            Assert.DoesNotContain(messages, Function(s) s.StartsWith("Created Page") OrElse s = "Job created")
+        End Using
+
+        Assert.Empty(Directory.GetFiles(sJobs))
+    End Sub
+
+    <Fact>
     Public Sub AMissingDaySheetIsReportedAndNothingIsMade()
         Dim sJobs As String = ProgramFolder.NewFolder()
         ProgramFolder.WriteSettings(sJobs)

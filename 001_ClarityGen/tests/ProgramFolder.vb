@@ -31,9 +31,10 @@ Public Class ProgramFolder
     '''     Writes Settings.xml with one empty row, then fills it through the program's own
     '''     SaveSettingsToFile, with the shipped samples and the stand-in's template job.
     ''' </summary>
-    Friend Shared Sub WriteSettings(ByVal sJobPath As String, Optional ByVal iPortNo As Integer = 5000)
+    Friend Shared Sub WriteSettings(ByVal sJobPath As String, Optional ByVal iPortNo As Integer = 5000, _
+                                    Optional ByVal sTemplateFile As String = "Jobs/Template.ppj")
         File.WriteAllText(Application.StartupPath & "/Settings.xml", "<settings><ClarityGen_Settings /></settings>")
-        SaveSettingsToFile(Sample(""), sJobPath, Sample("Jobs/Template.ppj"), "Job", "yyyyMMdd", "_00", 100, 10, _
+        SaveSettingsToFile(Sample(""), sJobPath, Sample(sTemplateFile), "Job", "yyyyMMdd", "_00", 100, 10, _
                            "localhost", iPortNo, Sample("Samples/TemplateSettings.xls"))
     End Sub
 
