@@ -72,6 +72,10 @@ internal sealed class DClarityXMLEvent10_EventProvider : DClarityXMLEvent10_Even
         System.Threading.Monitor.Enter(this);
         try
         {
+            // Before the first add, or after the last remove, there is no sink to look for.
+            if (m_aEventSinkHelpers == null)
+                return;
+
             // Look for the sink.
             int aCount = m_aEventSinkHelpers.Count;
             for (int aEventSinkHelperIndex = 0; aEventSinkHelperIndex < aCount; aEventSinkHelperIndex++)
@@ -127,6 +131,19 @@ internal sealed class DClarityXMLEvent10_EventProvider : DClarityXMLEvent10_Even
     
     public void Dispose() 
     {
+        // Unadvise the sinks still attached and release the connection point, as removing the
+        // last handler does; a later add calls Init again.
+        lock (this)
+        {
+            if (m_ConnectionPoint != null)
+            {
+                foreach (DClarityXMLEvent10_SinkHelper tmpSinkHelper in m_aEventSinkHelpers)
+                    m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
+                Marshal.ReleaseComObject(m_ConnectionPoint);
+                m_ConnectionPoint = null;
+                m_aEventSinkHelpers = null;
+            }
+        }
         GC.SuppressFinalize(this);
     }
 

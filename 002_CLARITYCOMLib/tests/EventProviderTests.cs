@@ -65,4 +65,15 @@ public class EventProviderTests
         ((DClarityXMLEvent10)sink).HaveDisconnected(1);
         Assert.Equal(new[] { "second" }, calls);
     }
+
+    [Fact]
+    public void RemovingAHandlerWhenNoneIsAddedLeavesTheServerAlone()
+    {
+        var server = new ConnectionPoint();
+        DClarityXMLEvent10_Event events = new DClarityXMLEvent10_EventProvider(server);
+
+        events.HaveDisconnected -= code => { };
+
+        Assert.Empty(server.Sinks);
+    }
 }
