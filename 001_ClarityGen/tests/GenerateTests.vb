@@ -14,6 +14,11 @@ Public Class GenerateTests
             TestWorkbook.DayRow("News", 1, 2, False, 12, 0), TestWorkbook.DayRow("Film", 2, 6, True, 15, 5)).Save()
     End Function
 
+    ''' <summary>The list's messages without the time in front of each.</summary>
+    Private Shared Function Messages(ByVal frm As frmMain) As List(Of String)
+        Return frm.lstMessage.Items.Cast(Of String)().Select(Function(s) s.Substring(s.IndexOf(": ") + 2)).ToList()
+    End Function
+
     Private Shared Function Page(ByVal job As XDocument, ByVal iNumber As Integer) As XElement
         Return job.Root.Elements("Page").Single(Function(p) CInt(p.Attribute("Number")) = iNumber)
     End Function
@@ -39,7 +44,7 @@ Public Class GenerateTests
                 Dim iNumber As Integer = CInt(sPage.Split(" "c)(0))
                 Dim created As XElement = Page(job, iNumber)
                 Assert.Equal(sPage.Substring(sPage.IndexOf("|") + 1), created.Attribute("Name").Value & "|" & created.Attribute("Wait").Value & "|" & created.Attribute("Delay").Value)
-                Assert.Contains("Created Page: " & iNumber & " - " & created.Attribute("Name").Value, frm.lstMessage.Items.Cast(Of String)().Select(Function(s) s.Substring(s.IndexOf(": ") + 2)))
+                Assert.Contains("Created Page: " & iNumber & " - " & created.Attribute("Name").Value, Messages(frm))
             Next
             Assert.Equal("Heading News", Page(job, 100).Elements("Field").First().Value)
             Assert.Equal("Next message", Page(job, 111).Elements("Field").ElementAt(1).Value)
@@ -82,9 +87,9 @@ Public Class GenerateTests
 
         Using boxes As New MessageBoxes
             Dim frm As frmMain = Generate(TwoEventDaySheet())
-            Dim messages As List(Of String) = frm.lstMessage.Items.Cast(Of String)().Select(Function(s) s.Substring(s.IndexOf(": ") + 2)).ToList()
-            Assert.Contains("Could not load template file", messages)
-            Assert.DoesNotContain(messages, Function(s) s.StartsWith("Created Page") OrElse s = "Job created")
+            Dim sMessages As List(Of String) = Messages(frm)
+            Assert.Contains("Could not load template file", sMessages)
+            Assert.DoesNotContain(sMessages, Function(s) s.StartsWith("Created Page") OrElse s = "Job created")
         End Using
 
         Assert.Empty(Directory.GetFiles(sJobs))
