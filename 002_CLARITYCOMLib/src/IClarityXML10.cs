@@ -10,7 +10,7 @@ namespace CLARITYCOMLib
     /// so the ids and the method order must stay as declared. Every int result is a status code
     /// that can be passed to TranslateErrorCode or followed by GetLastError.
     /// </summary>
-    [Guid("5299A73D-C656-4EF9-B5DA-2569F0E5B9F4"), ComImport, TypeLibType(0x1040)]
+    [Guid("5299A73D-C656-4EF9-B5DA-2569F0E5B9F4"), ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IClarityXML10
     {
         /// <summary>

@@ -7,7 +7,7 @@ namespace CLARITYCOMLib
     /// Helper interface that turns codes and enumerations into display text. Its DispIds are
     /// numbered separately from IClarityXML10, so the two id sets must not be mixed.
     /// </summary>
-    [TypeLibType(0x1040), ComImport, Guid("30E21169-E915-4F31-987A-F27A39DAFCBC")]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), ComImport, Guid("30E21169-E915-4F31-987A-F27A39DAFCBC")]
     public interface IClarityXMLUtility10
     {
         /// <summary>

@@ -7,7 +7,7 @@ namespace CLARITYCOMLib
     /// <summary>
     /// IDataStoreFields10 Interface
     /// </summary>
-    [System.Runtime.InteropServices.TypeLibTypeAttribute((short)4160)]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     [System.Runtime.InteropServices.GuidAttribute("1C054A3C-387D-41D2-B0D2-010B630FFC16")]
     [System.Runtime.InteropServices.ComImportAttribute()]
     public interface IDataStoreFields10
