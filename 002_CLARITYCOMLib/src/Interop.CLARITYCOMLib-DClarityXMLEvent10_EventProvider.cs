@@ -15,17 +15,10 @@ internal sealed class DClarityXMLEvent10_EventProvider : DClarityXMLEvent10_Even
     //===========================================================
     private void Init()
     {
-        // Get the connection point container.
-        UCOMIConnectionPointContainer ConnectionPointContainer = m_ConnectionPointContainer;
-
         // Find the connection point.
-		Guid tmpGuid;
-		// These bytes form the event interface's identifier. The container is asked for the
-		// connection point matching it.
-		tmpGuid=new Guid(new byte[] { 0x34, 0x34, 0x11, 0x4B, 0x03, 0xAE, 0x83, 0x40, 0x99, 0x63, 0xDB, 0x4C, 0xDB, 0x13, 0x90, 0x2F});
-		UCOMIConnectionPoint tmpConnectionPoint;
-        ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out tmpConnectionPoint);
-        m_ConnectionPoint=tmpConnectionPoint;
+		// The container is asked for the connection point of the event interface.
+		Guid tmpGuid = typeof(DClarityXMLEvent10).GUID;
+        m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out m_ConnectionPoint);
 
         // Create the sink helper array.
         m_aEventSinkHelpers = new ArrayList();
