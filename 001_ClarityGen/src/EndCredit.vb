@@ -146,12 +146,16 @@ Public Class EndCredit
         End Get
     End Property
 
-    Public Function get_ECI(ByVal iIndex As Integer) As ECI_Def
-        Return uECI(iIndex)
-    End Function
+    Public ReadOnly Property ECI(ByVal iIndex As Integer) As ECI_Def
+        Get
+            Return uECI(iIndex)
+        End Get
+    End Property
 
-    Public Function get_ECIData(ByVal iIndex As Integer) As ECI_Data
-        Return uECIData(iIndex)
-    End Function
+    Public ReadOnly Property ECIData(ByVal iIndex As Integer) As ECI_Data
+        Get
+            Return uECIData(iIndex)
+        End Get
+    End Property
 
 End Class

@@ -157,8 +157,8 @@ Partial Public Class frmMain
             ' The increment must be at least the largest page count of any event, or events
             ' overwrite each other's page numbers.
             iNewPageNo = iGetFirstPage() + iECI * iGetPageIncrement()
-            uECI = ECI.get_ECI(iECI)
-            uECIData = ECI.get_ECIData(iECI)
+            uECI = ECI.ECI(iECI)
+            uECIData = ECI.ECIData(iECI)
 
             ' Get the relevant page, and the related fields
             pDef = Templates.GetPages(uECI)

@@ -17,15 +17,15 @@ Public Class EndCreditTests
 
         Assert.True(bDone)
         Assert.Equal(4, ec.Count)
-        Dim uECI As ECI_Def = ec.get_ECI(3)
+        Dim uECI As ECI_Def = ec.ECI(3)
         Assert.Equal(("Saturday Film", 2, 4, 6, 1, True, False, 15, 5), (uECI.Name, uECI.TypeID, uECI.OrderID, uECI.AFD, uECI.CreditStyleID, _
                                                                         uECI.PubAnno, uECI.NextTimeCaption, uECI.ECADuration, uECI.PubAnnoDuration))
-        Dim uData As ECI_Data = ec.get_ECIData(3)
+        Dim uData As ECI_Data = ec.ECIData(3)
         Assert.Equal(("Tonight's film", "film.png", False, True, False, "", ">", "The Big Premiere", "21:00", "Brought to you by our sponsor"), _
                      (uData.Heading, uData.SlotFileName, uData.EnableLater, uData.EnableNext, uData.EnableThen, uData.EnableLaterChar, _
                       uData.EnableNextChar, uData.ProgrammeNext, uData.TimeNext, uData.MessageNext))
-        Assert.Equal(("Bedtime Songs", "18:00", "Sleep well", "Cartoons"), (ec.get_ECIData(2).ProgrammeThen, ec.get_ECIData(2).TimeThen, _
-                                                                          ec.get_ECIData(2).MessageThen, ec.get_ECIData(2).ProgrammeLater))
+        Assert.Equal(("Bedtime Songs", "18:00", "Sleep well", "Cartoons"), (ec.ECIData(2).ProgrammeThen, ec.ECIData(2).TimeThen, _
+                                                                          ec.ECIData(2).MessageThen, ec.ECIData(2).ProgrammeLater))
         Assert.Empty(titles)
     End Sub
 
