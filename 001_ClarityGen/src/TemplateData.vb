@@ -340,8 +340,8 @@ Public Class TemplateData
         Dim drField As Template.Field_DetailsRow
         Dim FieldDetails As Template.Field_DetailsDataTable
 
-        Dim eExtractedFields As New ECI_Fields
-        Dim eLabeledFields As New ECI_Fields
+        Dim eExtractedFields As ECI_Fields
+        Dim eLabeledFields As ECI_Fields
 
         FieldDetails = DirectCast(dsTemplates.Tables("Field Details"), Template.Field_DetailsDataTable)
 

@@ -36,7 +36,6 @@ Partial Public Class frmMain
 
         Dim bDone As Boolean
         Dim mEndCredit As EndCredit
-        Dim uECI As ECI_Def
         Dim mMessage As MiveTiaMessage
         Dim tTemplates As TemplateData
         Dim sTemplateSettingsFile As String
@@ -104,15 +103,13 @@ Partial Public Class frmMain
        ByVal Templates As TemplateData, ByVal mMessage As MiveTiaMessage)
         Dim uECI As ECI_Def
         Dim uECIData As ECI_Data
-        Dim iECI, iNewPageNo, iCurrIndex, iStartBreak As Integer
-        Dim iNewPage, iLastTemplate, iTmp1, iPage, iTemplate, iTmp As Integer
+        Dim iECI, iNewPageNo, iPageWait As Integer
+        Dim iTmp1, iPage, iTemplate As Integer
 
         Dim objClarity As New ClarityXML10Class
         Dim objFields As New ClarityFields10Class
         Dim pDef As Pages
-        Dim nDefTrig As Integer
-        Dim sDefTrig, sDefCycleTrig, sPageName, sTmp As String
-        Dim iCycleTrig As Integer
+        Dim sDefTrig, sPageName As String
         Dim sNew As String
         Dim iStopAtTime As Integer
 
@@ -168,35 +165,35 @@ Partial Public Class frmMain
                 iPage = iNewPageNo + iTmp1
                 ' Name is the event name, its AFD display and the 1-based page within the event,
                 ' so the second page of an event ends in "(2)".
-                sTmp = uECI.Name & " " & sAFDDisplay(uECI.AFD) & " (" & CStr(iTmp1 + 1) & ")"
+                sPageName = uECI.Name & " " & sAFDDisplay(uECI.AFD) & " (" & CStr(iTmp1 + 1) & ")"
                 objFields = objCreateFields(pDef.Page(iTmp1), uECIData, Templates)
                 Call objClarity.CreatePageFromTemplate(iPage, pDef.Page(iTmp1), objFields, True)
                 iTemplate = pDef.Page(iTmp1)
 
-                Call objClarity.SetPageName(iPage, sTmp)
+                Call objClarity.SetPageName(iPage, sPageName)
                 ' Wait decides how Dur is read: True means a time, False means a number of cycles.
                 If pDef.Wait(iTmp1) Then
                     ' Wait for a certain amount of time
-                    nDefTrig = objClarity.SetPageTrigger(iPage, PageWaitMode.cxTime, pDef.Dur(iTmp1))
+                    Call objClarity.SetPageTrigger(iPage, PageWaitMode.cxTime, pDef.Dur(iTmp1))
                 Else
                     ' Wait for a certain amount of cycles
                     Call objClarity.SetPageTrigger(iPage, PageWaitMode.cxCycles, pDef.Dur(iTmp1))
                 End If
-                Call objClarity.AskPageTrigger(iPage, iStartBreak, sDefTrig)
-                mMessage.Message("Created Page: " & iPage.ToString & " - " & sTmp)
+                Call objClarity.AskPageTrigger(iPage, iPageWait, sDefTrig)
+                mMessage.Message("Created Page: " & iPage.ToString & " - " & sPageName)
             Next
         Next
         ' The final page goes one number after the last page created. It reuses the last template,
         ' the fields and the AFD of the last event. With no events, iPage and iTemplate are still
         ' 0, so this becomes page 1 from template 0.
         iPage = iPage + 1
-        sTmp = "Final Page " & sAFDDisplay(uECI.AFD)
+        sPageName = "Final Page " & sAFDDisplay(uECI.AFD)
         Call objClarity.CreatePageFromTemplate(iPage, iTemplate, objFields, True)
-        Call objClarity.SetPageName(iPage, sTmp)
+        Call objClarity.SetPageName(iPage, sPageName)
         ' A zero time trigger on the closing page.
-        nDefTrig = objClarity.SetPageTrigger(iPage, PageWaitMode.cxTime, "00:00")
-        Call objClarity.AskPageTrigger(iPage, iStartBreak, sDefTrig)
-        mMessage.Message("Created Page: " & iPage.ToString & " - " & sTmp)
+        Call objClarity.SetPageTrigger(iPage, PageWaitMode.cxTime, "00:00")
+        Call objClarity.AskPageTrigger(iPage, iPageWait, sDefTrig)
+        mMessage.Message("Created Page: " & iPage.ToString & " - " & sPageName)
 
         ' Saves only after every event page and the final page exist.
         Call objClarity.SaveJob("", "")
@@ -283,9 +280,8 @@ Partial Public Class frmMain
         Dim objFields10 As New ClarityFields10Class
         Dim uField As ECI_Fields
 
-        uField = New ECI_Fields
-        ' The object created above is replaced here. If Fields returns Nothing, an empty field set
-        ' is returned and the page is built with no fields.
+        ' If Fields returns Nothing, an empty field set is returned and the page is built with no
+        ' fields.
         uField = Templates.Fields(iTemplate, data)
 
         If Not uField Is Nothing Then
