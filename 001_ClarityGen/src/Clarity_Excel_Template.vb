@@ -302,7 +302,7 @@ Public Class MiveTiaMessage
 
     Friend Sub AutoArchiveFolder(ByVal sFolderName As String, ByVal sExt As String, ByVal iOlderThanDays As Integer, Optional ByRef objMessage As MiveTiaMessage = Nothing)
 
-        Dim nowCutOff As Date, fileLastWrite As IO.FileInfo, sNewFolderName As String, sFile As String
+        Dim nowCutOff As Date, fiFile As IO.FileInfo, sNewFolderName As String, sFile As String
         'Taking the folder name passes this routine an extension. This extension is what the user wants
         'to process. For example the log files are *.txt files.
         If sFolderName.EndsWith("\") Then
@@ -325,20 +325,20 @@ Public Class MiveTiaMessage
         ' subfolders are not picked up again.
         For Each sFile In Directory.GetFiles(sFolderName, sExt)
             'Get file information.
-            fileLastWrite = New IO.FileInfo(sFile)
+            fiFile = New IO.FileInfo(sFile)
             'Get file creation date.
-            If fileLastWrite.CreationTime < nowCutOff Then
+            If fiFile.CreationTime < nowCutOff Then
                 ' Files go into a subfolder named after the full month name and year of
                 ' creation, in the current culture.
-                sNewFolderName = sFolderName & "\" & fileLastWrite.CreationTime.ToString("MMMM yyyy") & "\"
+                sNewFolderName = sFolderName & "\" & fiFile.CreationTime.ToString("MMMM yyyy") & "\"
                 If Not Directory.Exists(sNewFolderName) Then
                     Directory.CreateDirectory(sNewFolderName)
                 End If
                 'Move files to old folder from current.
                 'Can't overwrite, but will throw exception.
-                fileLastWrite.MoveTo(sNewFolderName & fileLastWrite.Name)
+                fiFile.MoveTo(sNewFolderName & fiFile.Name)
                 If Not objMessage Is Nothing Then
-                    objMessage.Message("Moved: " & fileLastWrite.Name & " to: " & sNewFolderName)
+                    objMessage.Message("Moved: " & fiFile.Name & " to: " & sNewFolderName)
                 End If
             End If
         Next

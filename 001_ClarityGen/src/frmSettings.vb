@@ -28,7 +28,7 @@ Public Class frmSettings
        Private Sub SaveSettings()
            ' The numeric fields are converted with Integer.Parse here, so their text must already
            ' be whole numbers when this runs.
-           SaveSettingsToFile((Me.txtExcelPath.Text), (Me.txtClarityPath.Text), (Me.txtTemplateFile.Text), (Me.txtJobPrefix.Text), (Me.txtJobDateFormat.Text), (Me.txtJobVersionFormat.Text), Integer.Parse(Me.txtStartPage.Text), Integer.Parse(Me.txtPageIncrement.Text), (Me.txtHostname.Text), Integer.Parse(Me.txtPortNo.Text), Me.txtExcelTemplateSettings.Text)
+           SaveSettingsToFile(Me.txtExcelPath.Text, Me.txtClarityPath.Text, Me.txtTemplateFile.Text, Me.txtJobPrefix.Text, Me.txtJobDateFormat.Text, Me.txtJobVersionFormat.Text, Integer.Parse(Me.txtStartPage.Text), Integer.Parse(Me.txtPageIncrement.Text), Me.txtHostname.Text, Integer.Parse(Me.txtPortNo.Text), Me.txtExcelTemplateSettings.Text)
        End Sub
        Private Sub CheckClose()
            Dim iResult As DialogResult
